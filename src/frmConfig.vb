@@ -229,7 +229,7 @@ Catch1:
 	End Sub
 
 	Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
-		Me.Hide()
+		Me.Close()
 		Exit Sub
 	End Sub
 

@@ -50,16 +50,41 @@ Partial Public Class frmMain
 		PrintLine(1, "Log out")
 		PrintLine(1, "Log out")
 		FileClose(1)
+		Timer1.Start()
 		Call updateAccNumberCB()
 
 
 		cbTr.Text = "1. Deposit ايداع"
 		cbTr.Items.Add("1. Deposit ايداع")
 		cbTr.Items.Add("2. Withdrow سحب")
-		Const v2 = 1013
-		Const v1 = 16
 
 		'security layer
+		If RegKeyIsValid() Then
+			lblDemo.Visible = False
+		Else
+			Exit Sub
+		End If
+		'end security layer
+		txtTr.Text = ""
+		txtTrDay.Text = Day(Now)
+		txtTrMonth.Text = Month(Now)
+		txtTrYear.Text = Year(Now)
+		txtTrTime.Text = Format(Now, "HH:mm:ss")
+
+		txtBalance.Text = ""
+		txtPropName.Text = ""
+
+		Exit Sub
+errhand:
+		MsgBox("General Failure Error. Make sure that your data base is available and accessable. If the problem persists, then try to run the program again or contact the Manufacturer.", MsgBoxStyle.Critical + MsgBoxStyle.OKOnly)
+	End Sub
+	'--------------- end frmMain ------------------------
+	''' <summary>
+	''' The licence check of frmMain_Load and Verify Reg Key: the key stored in vb.dll.
+	''' </summary>
+	Private Function RegKeyIsValid() As Boolean
+		Const v2 = 1013
+		Const v1 = 16
 		If System.IO.File.Exists("vb.dll") Then
 			'----------------------------------
 			FileOpen(1, "vb.dll", OpenMode.Input)
@@ -77,33 +102,10 @@ Partial Public Class frmMain
 				char_ = Mid(rend, k, 1)
 				fchs = fchs + Asc(char_)
 			Next k
-			If fchs = v2 And Len(rend) = v1 Then
-				lblDemo.Visible = False
-
-			Else
-
-
-				Exit Sub
-			End If
-		Else
-			Exit Sub
-
+			Return fchs = v2 And Len(rend) = v1
 		End If
-		'end security layer
-		txtTr.Text = ""
-		txtTrDay.Text = Day(Now)
-		txtTrMonth.Text = Month(Now)
-		txtTrYear.Text = Year(Now)
-		txtTrTime.Text = Format(Now, "HH:mm:ss")
-
-		txtBalance.Text = ""
-		txtPropName.Text = ""
-
-		Exit Sub
-errhand:
-		MsgBox("General Failure Error. Make sure that your data base is available and accessable. If the problem persists, then try to run the program again or contact the Manufacturer.", MsgBoxStyle.Critical + MsgBoxStyle.OKOnly)
-	End Sub
-	'--------------- end frmMain ------------------------
+		Return False
+	End Function
 	Public Function updateAccNumberCB()
 		Dim myConnection As OleDbConnection = New OleDbConnection("PROVIDER=Microsoft.Jet.OLEDB.4.0; Data Source = " + "zakah.mdb")
 
@@ -253,7 +255,7 @@ ErrHandler:
 
 	Private Sub MenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem3.Click
 		Dim helpurl As String
-		helpurl = "file:///" & CurDir() & "\help.htm"
+		helpurl = "file:///" & CurDir() & "/help.htm"
 		System.Diagnostics.Process.Start("IExplore.exe", helpurl)
 	End Sub
 
@@ -271,5 +273,55 @@ ErrHandler:
 
 	Private Sub txtTrYear_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTrYear.TextChanged
 
+	End Sub
+
+	Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+		Call updateAccNumberCB()
+	End Sub
+
+	Private Sub cbAccNumber_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbAccNumber.SelectedIndexChanged
+		txtAccNumber.Text = cbAccNumber.Text
+	End Sub
+
+	''' <summary>
+	''' Opens frmConfig when the typed password is the one that frmConfig stores, encoded, in
+	''' sql2.var. While there is no sql2.var the password is empty.
+	''' </summary>
+	Private Sub btnAdminPassOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdminPassOK.Click
+		Dim sqlEncPassword As String = Encode("", "<ENCODE_KEY>")
+		If System.IO.File.Exists("sql2.var") Then
+			FileOpen(1, "sql2.var", OpenMode.Input)
+			sqlEncPassword = LineInput(1)
+			FileClose(1)
+		End If
+		If Encode(txtAdminPass.Text, "<ENCODE_KEY>") <> sqlEncPassword Then
+			MsgBox("Wrong Admin Password!", MsgBoxStyle.Critical + MsgBoxStyle.OKOnly)
+			Exit Sub
+		End If
+		grpAdminPass.Visible = False
+		Dim NewConfig As New frmConfig
+		NewConfig.ShowDialog()
+	End Sub
+
+	Private Sub Button3_Click_5(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+		grpAdminPass.Visible = False
+	End Sub
+
+	Private Sub MenuItem14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem14.Click
+		Dim regkey As String = InputBox("Enter your registration key:", "Register")
+		If regkey = "" Then Exit Sub
+		FileOpen(1, "vb.dll", OpenMode.Output)
+		PrintLine(1, Encode(regkey, "6301523"))
+		FileClose(1)
+		Button10_Click(sender, e)
+	End Sub
+
+	Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button10.Click
+		If RegKeyIsValid() Then
+			lblDemo.Visible = False
+			MsgBox("The registration key is valid. Thank you for registering.", MsgBoxStyle.Information)
+		Else
+			MsgBox("The registration key is not valid. This remains the demo version.", MsgBoxStyle.Critical)
+		End If
 	End Sub
 End Class

@@ -117,10 +117,14 @@ Partial Public Class frmMain
 
         If txtBalance.Text = "" Then
             accbal = "0"
+        Else
+            accbal = txtBalance.Text
         End If
 
         If txtPropName.Text = "" Then
             propname = "NA"
+        Else
+            propname = txtPropName.Text
         End If
 
 
@@ -217,7 +221,7 @@ Partial Public Class frmMain
             End While
             drpt.Close()
 
-            If x >= 20 And lblDemo.Visible = True Then
+            If indexlength >= 20 And lblDemo.Visible = True Then
                 MsgBox("Sorry, your Demo version does not allow you to add more transactions. You can buy the registered version to get un-limited transactions عفوا ان نسختك التجريبية هذه لا تسمح لك باضافة مزيد من العمليات. يمكنك شراء النسخة الأصلية لكي تتمكن من اضافة أي عدد من العمليات", MsgBoxStyle.Critical)
                 Exit Sub
             End If
@@ -239,7 +243,7 @@ Partial Public Class frmMain
                 'Create new tables zakah+index
                 tabname = "ZakahCashFlow" + CStr(newcashflowindx)
 
-                sql = "CREATE TABLE  " + tabname + " (SN autoincrement, AccNumber varchar(40), trdate varchar(20), trtime varchar(20), amount number(20,2), balance number(20,2), withdate varchar(20), actdate varchar(20), propname vchar(50))"
+                sql = "CREATE TABLE  " + tabname + " (SN autoincrement, AccNumber varchar(40), trdate varchar(20), trtime varchar(20), amount number(20,2), balance number(20,2), withdate varchar(20), actdate varchar(20), propname varchar(50), trans varchar(50))"
 
                 sqlcmd.CommandText = sql
                 Console.WriteLine("CREATE:" + CStr(sqlcmd.ExecuteNonQuery))
@@ -527,8 +531,8 @@ err1:
         End If
     End Sub
 
-    Private Sub optNewTr_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optNewTr.CheckedChanged
-        If optNewTr.Checked = True Then
+    Private Sub optNewTr_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optNewTr.CheckedChanged, optPayZakah.CheckedChanged
+        If sender.Checked = True Then
             txtActDateyyyy.Enabled = False
             txtActDatemm.Enabled = False
             txtActDatedd.Enabled = False

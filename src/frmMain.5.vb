@@ -184,9 +184,9 @@ Partial Public Class frmMain
             Dim mindiff As Integer
             For i2 = 0 To dsDAt2.Tables(0).Rows.Count() - 1
 
-                ' Grid column 1 must hold dates as dd/mm/yyyy, because day, month and year are
+                ' Grid column 2 is trdate, which holds dates as dd/mm/yyyy: day, month and year are
                 ' read at positions 1, 4 and 7.
-                onedatevalues = CStr(DataGrid1(i2, 1))
+                onedatevalues = CStr(DataGrid1(i2, 2))
 
                 dayd = CInt((Mid(onedatevalues, 1, 2))) + CInt((Mid(onedatevalues, 4, 2))) * 30 + CInt((Mid(onedatevalues, 7, 4))) * 365
 
@@ -221,7 +221,7 @@ Partial Public Class frmMain
             End If
             ' The text boxes are refilled from the selected row, so after a closest-date match
             ' they show the date actually found.
-            onedatevalues = DataGrid1(Me.DataGrid1.CurrentRowIndex, 1)
+            onedatevalues = DataGrid1(Me.DataGrid1.CurrentRowIndex, 2)
 
             txtWithDatedd.Text = Mid(onedatevalues, 1, 2)
             txtWithDatemm.Text = Mid(onedatevalues, 4, 2)
@@ -393,11 +393,11 @@ err1:   MsgBox("General Failure Error. Make sure that you are properly connected
 err1:   MsgBox("General Failure Error. Make sure that you are properly connected to the system, the information you entered are in the correct format, and that the data integrety is correct. If the problem persists, then try to run the program again or contact the Manufacturer.", MsgBoxStyle.Critical)
     End Sub
 
-    Private Sub MenuItem12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem12.Click
+    Private Sub MenuItem12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem12.Click, Button8.Click
         cmdComputeZakah.PerformClick()
     End Sub
 
-    Private Sub MenuItem10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem10.Click
+    Private Sub MenuItem10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem10.Click, Button4.Click
         cmdSaveTr.PerformClick()
     End Sub
 
@@ -507,15 +507,15 @@ err1:   MsgBox("General Failure Error. Make sure that you are properly connected
         cmdNewCustomer.PerformClick()
     End Sub
 
-    Private Sub MenuItem6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem6.Click
+    Private Sub MenuItem6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem6.Click, Button7.Click
         cmdViewCust.PerformClick()
     End Sub
 
-    Private Sub MenuItem7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem7.Click
+    Private Sub MenuItem7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem7.Click, Button9.Click
         cmdViewZakah.PerformClick()
     End Sub
 
-    Private Sub MenuItem5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem5.Click
+    Private Sub MenuItem5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem5.Click, Button6.Click
         cmdViewTr.PerformClick()
     End Sub
 
@@ -584,7 +584,7 @@ err1:   MsgBox("General Failure Error. Make sure that you are properly connected
     ''' Deletes the selected grid row. The grid caption decides the target table and which column
     ''' holds the account number.
     ''' </summary>
-    Private Sub MenuItem13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem13.Click
+    Private Sub MenuItem13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem13.Click, Button5.Click
         On Error GoTo err1
         ' Column 0 is read as the integer key SN. On the customer grid column 0 is the account
         ' number, so it must also convert to an Integer or err1 is reached.

@@ -1,0 +1,14 @@
+Public Class frmAbout
+
+	Public Sub New()
+		MyBase.New()
+
+		'This call is required by the Windows Form Designer.
+		InitializeComponent()
+	End Sub
+
+	Private Sub cmdOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOK.Click
+		Me.Close()
+	End Sub
+
+End Class
