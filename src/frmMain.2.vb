@@ -52,15 +52,17 @@ Partial Public Class frmMain
         UpdateProgressBar(0, accounts.Count, 1, 0)
         For Each accnum As String In accounts
             StatusBar1.Text = "Computing zakah for Acc.: " & accnum & " (" & CStr(n + 1) & " of " & CStr(accounts.Count) & ")"
-            ' The balance on a day is the sum of the amounts that the account owned by then.
-            Dim balance = Function(onday As Date) Enumerable.Range(0, owned.Count).Where(Function(r) owners(r) = accnum And owned(r) <= onday).Sum(Function(r) amounts(r))
+            ' The account's rows, read once; the balance on a day is the sum of the amounts that the
+            ' account owned by then.
+            Dim mine As List(Of Integer) = Enumerable.Range(0, owned.Count).Where(Function(r) owners(r) = accnum).ToList()
+            Dim balance = Function(onday As Date) mine.Where(Function(r) owned(r) <= onday).Sum(Function(r) amounts(r))
             Dim values As New List(Of Object) From {accnum}
             For k = 1 To 12
                 Dim opens As Date = DateSerial(Year(Now) - 1, k + 1, 1)
                 Dim closes As Date = DateSerial(Year(Now), k + 1, 0)
                 Dim lowest As Double = balance(opens)
-                For i = 0 To owned.Count - 1
-                    If owners(i) = accnum And owned(i) > opens And owned(i) <= closes Then lowest = Math.Min(lowest, balance(owned(i)))
+                For Each i In mine
+                    If owned(i) > opens And owned(i) <= closes Then lowest = Math.Min(lowest, balance(owned(i)))
                 Next
                 values.Add(If(lowest > 0, Math.Round(lowest * 0.025, 2), 0))
             Next
