@@ -402,7 +402,7 @@ err1:
     Public Function getcarinfo(ByVal num As String) As Object
 
         Dim sql As String
-        Dim plate, drivercar, ownercar, carstr, movcar, phone As String
+        Dim plate, drivercar, ownercar, carstr, movcar, phone, carphone As String
 
         'Declare  OleDb.OleDbConnection object 
         Dim conn As New OleDb.OleDbConnection("PROVIDER=Microsoft.Jet.OLEDB.4.0; Data Source = zakah.mdb")
@@ -443,9 +443,10 @@ err1:
                 ' than 10 characters gives Mid a start below 1, which throws and lands in the
                 ' Catch block.
                 If Mid(phone, numlen - 9, 9) = Mid(num, ownerlen - 9, 9) Then
-                    ' When several rows match, the last matching row supplies the driver, car and
-                    ' plate.
+                    ' When several rows match, the last matching row supplies the driver, phone, car
+                    ' and plate.
                     phonecarrecordcount = 1
+                    carphone = phone
                     drivercar = drpt.Item("Driver")
                     carstr = drpt.Item("Car")
                     plate = drpt.Item("PlateNumber")
@@ -456,7 +457,7 @@ err1:
 
             If phonecarrecordcount = 1 Then
 
-                src = drivercar + ", " + phone + ", " + carstr + ", " + plate
+                src = drivercar + ", " + carphone + ", " + carstr + ", " + plate
                 getcarinfo = src
                 Exit Function
 
@@ -483,8 +484,8 @@ err1:
             txtWithDateyyyy.Text = Format(Now, "yyyy")
 
             ' A negative amount cancels this option by selecting optNewTr, whose handler disables
-            ' every date box.
-            If CSng(txtTr.Text) < 0 Then
+            ' every date box. An empty or non-numeric amount counts as 0 and leaves the option on.
+            If Val(txtTr.Text) < 0 Then
                 MsgBox("This operation is not valid for Withdrawal!", MsgBoxStyle.Critical)
                 optNewTr.Checked = True
             Else
@@ -510,8 +511,8 @@ err1:
             txtActDateyyyy.Text = Format(Now, "yyyy")
 
             ' A negative amount cancels this option by selecting optNewTr, whose handler disables
-            ' every date box.
-            If CSng(txtTr.Text) < 0 Then
+            ' every date box. An empty or non-numeric amount counts as 0 and leaves the option on.
+            If Val(txtTr.Text) < 0 Then
                 MsgBox("This operation is not valid for Withdrawal!", MsgBoxStyle.Critical)
                 optNewTr.Checked = True
             Else

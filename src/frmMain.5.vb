@@ -586,10 +586,10 @@ err1:   MsgBox("General Failure Error. Make sure that you are properly connected
     ''' </summary>
     Private Sub MenuItem13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem13.Click, Button5.Click
         On Error GoTo err1
-        ' Column 0 is read as the integer key SN. On the customer grid column 0 is the account
-        ' number, so it must also convert to an Integer or err1 is reached.
+        ' Column 0 is the key SN on the cash-flow and payment grids, and the account number on the
+        ' customer grid; only the SN is converted to an Integer, in its DELETE.
         Dim rowno As Integer = DataGrid1.CurrentRowIndex
-        Dim onevalue As Integer = DataGrid1(rowno, 0)
+        Dim onevalue As Object = DataGrid1(rowno, 0)
         Dim onevalue2 As String = DataGrid1.CaptionText
         Dim MySqlstatement As String
         Dim mtext As String
@@ -600,7 +600,7 @@ err1:   MsgBox("General Failure Error. Make sure that you are properly connected
             accountnumber = DataGrid1(rowno, 1)
             ' The caption is used directly as the table name. SN is concatenated as an Integer,
             ' and the account number is bound as a parameter.
-            MySqlstatement = "delete from " & onevalue2 & " where SN=" & CStr(onevalue) & " and AccNumber = ?"
+            MySqlstatement = "delete from " & onevalue2 & " where SN=" & CStr(CInt(onevalue)) & " and AccNumber = ?"
             mtext = "WARNING: Are you sure you want to delete the selected record from the database?: Acc=" & accountnumber & "? Deleting this record will permanently remove it from the data base!"
         ElseIf InStr(onevalue2, "Zakahcustinfo") Then
             accountnumber = DataGrid1(rowno, 0)

@@ -75,6 +75,11 @@ Public Class TransactionTests
     Public Sub DateOptionsStoreTheWithdrawalDateAndRefuseANegativeAmount()
         AddAccounts("1001")
         Start()
+        Main.txtTr.Text = ""
+        Main.optActDate.Checked = True
+        Main.optWithDate.Checked = True
+        Assert.True(Main.txtWithDatedd.Enabled And Not Main.txtActDatedd.Enabled)
+        Main.optNewTr.Checked = True
         Main.txtTr.Text = "-5"
         Assert.Contains("not valid for Withdrawal", Answer(Sub() Main.optActDate.Checked = True, "OK")(0))
         Assert.True(Main.optNewTr.Checked)
@@ -127,5 +132,13 @@ Public Class TransactionTests
         Main.txtWithDatemm.Text = "02"
         Assert.Contains("Withdrawal Date is found", Answer(Sub() Main.cdmWithSearch.PerformClick(), "OK")(0))
         Assert.Equal(0, Main.DataGrid1.CurrentRowIndex)
+    End Sub
+
+    <Fact>
+    Public Sub CarInfoJoinsTheMatchedCarsPhone()
+        Sql("CREATE TABLE cars (MobilePhone varchar(20), Driver varchar(50), Car varchar(50), PlateNumber varchar(20))")
+        Sql("INSERT INTO cars VALUES ('0501234567','Ali','Camry','ABC 123'), ('0559999999','Sami','Accord','XYZ 9')")
+        Start()
+        Assert.Equal("Ali, 0501234567, Camry, ABC 123", Main.getcarinfo("0501234567"))
     End Sub
 End Class

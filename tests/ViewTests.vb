@@ -39,7 +39,7 @@ Public Class ViewTests
 
     <Fact>
     Public Sub DeleteRemovesTheSelectedCashFlowRowPaymentAndAccount()
-        AddAccounts("1001", "1002")
+        AddAccounts("1001", "1002", "A-7")
         Sql("INSERT INTO ZakahCashFlow1 (AccNumber,trdate,amount) VALUES ('1001','01/01/2020',5), ('1002','01/01/2020',6)")
         Sql("INSERT INTO ZakahPayments (AccNumber,trdate,amount) VALUES ('1001','01/01/2020',7)")
         Start()
@@ -53,6 +53,8 @@ Public Class ViewTests
         Main.cmdViewCust.PerformClick()
         Main.DataGrid1.CurrentRowIndex = 1
         Answer(Sub() Main.MenuItem13.PerformClick(), "No")
+        Answer(Sub() Main.MenuItem13.PerformClick(), "Yes", "OK")
+        Main.DataGrid1.CurrentRowIndex = 1
         Answer(Sub() Main.MenuItem13.PerformClick(), "Yes", "OK")
         Assert.Equal({"1001"}, GridColumn(0))
     End Sub
