@@ -74,6 +74,7 @@ Public Class frmConfig
 		Exit Sub
 Catch1:
 		MsgBox("General Failure Error in: frmNewCustomer.cmdCreate. Make sure that you are properly logged in to the system and that the Tables are not already created!.", vbOKOnly + vbCritical)
+		Connect.Close()
 		Exit Sub
 	End Sub
 
@@ -109,6 +110,7 @@ Catch1:
 			lMaxRows = CInt(sqlReader("CashFlowMaxRowSize"))
 		End While
 		sqlReader.Close()
+		Connect.Close()
 		txtMaxRowSize.Text = CStr(lMaxRows)
 		Exit Sub
 Catch1:
@@ -183,6 +185,7 @@ Catch1:
 		Exit Sub
 Catch1:
 		MsgBox("General Failure Error: Make sure that all the tables you want to delete exist on the database!", vbOKOnly + vbCritical)
+		Connect.Close()
 		Exit Sub
 
 	End Sub
@@ -224,6 +227,7 @@ Catch1:
 		Exit Sub
 Catch1:
 		MsgBox("General Failure Error in: Make sure that you are properly logged in to the system and that the number you entered is valid integer!.", vbOKOnly + vbCritical)
+		Connect.Close()
 		Exit Sub
 
 	End Sub

@@ -138,10 +138,12 @@ Partial Public Class frmMain
         ' This search always uses the newest cash-flow table. Unlike the transaction view, it
         ' never asks for a table number.
         tblname = "ZakahCashFlow" & CStr(newcashflowtblindx)
-        ' Only strictly negative amounts are withdrawals here, so zero-amount rows are not loaded.
-        MySqlstatement = "SELECT * FROM " & tblname & " where amount<0"
+        ' Only strictly negative amounts of this account are withdrawals here, so zero-amount rows
+        ' are not loaded.
+        MySqlstatement = "SELECT * FROM " & tblname & " where amount<0 and AccNumber = ?"
         dsDAt2 = New DataSet("zakahDataSet")
         dbDataAdapter2 = New System.Data.OleDb.OleDbDataAdapter(MySqlstatement, myconnection)
+        dbDataAdapter2.SelectCommand.Parameters.AddWithValue("?", accountnumber)
         dbDataAdapter2.Fill(dsDAt2, "amount")
 
         DataGrid1.SetDataBinding(dsDAt2, "amount")
@@ -230,6 +232,7 @@ Partial Public Class frmMain
 
         Exit Sub
 err1:   MsgBox("General Failure Error. Make sure that you are properly connected to the system and that the information you entered are in the correct format. If the problem persists, then try to run the program again or contact the Manufacturer.", MsgBoxStyle.Critical)
+        myconnection.Close()
     End Sub
 
     Private Sub DataGrid1_Navigate(ByVal sender As Object, ByVal ne As System.Windows.Forms.NavigateEventArgs) Handles DataGrid1.Navigate
@@ -367,6 +370,7 @@ err1:   MsgBox("General Failure Error. Make sure that you are properly connected
             ' Accepted numbers run from 1 to the highest table index.
             If CFtableindex <= 0 Or CFtableindex > newcashflowtblindx Then
                 MsgBox("Error in entering the table number!", MsgBoxStyle.Critical)
+                myconnection.Close()
                 Exit Sub
             End If
 
@@ -391,6 +395,7 @@ err1:   MsgBox("General Failure Error. Make sure that you are properly connected
         myconnection.Close()
         Exit Sub
 err1:   MsgBox("General Failure Error. Make sure that you are properly connected to the system, the information you entered are in the correct format, and that the data integrety is correct. If the problem persists, then try to run the program again or contact the Manufacturer.", MsgBoxStyle.Critical)
+        myconnection.Close()
     End Sub
 
     Private Sub MenuItem12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem12.Click, Button8.Click
@@ -664,6 +669,7 @@ err1:   MsgBox("General Failure Error. Make sure that you are properly connected
 
         Exit Sub
 err1:   MsgBox("Error: Make sure that you selected a valid row in the database!", MsgBoxStyle.Critical)
+        If myconnection IsNot Nothing Then myconnection.Close()
     End Sub
 
     ''' <summary>

@@ -68,6 +68,7 @@ Partial Public Class frmMain
         Exit Sub
 trouble:
         MsgBox("General Failure Error. Make sure that you are properly connected to the system, the information you entered are in the correct format, and that the data integrety is correct. If the problem persists, then try to run the program again or contact the Manufacturer.", MsgBoxStyle.Critical)
+        conn.Close()
 
 
     End Sub
