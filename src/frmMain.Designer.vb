@@ -59,7 +59,7 @@ Partial Public Class frmMain
         Me.txtActDatedd = New System.Windows.Forms.TextBox
         Me.txtWithDateyyyy = New System.Windows.Forms.TextBox
         Me.GroupBox7 = New System.Windows.Forms.GroupBox
-        Me.cdmWithSearch = New System.Windows.Forms.Button
+        Me.cmdWithSearch = New System.Windows.Forms.Button
         Me.GroupBox6 = New System.Windows.Forms.GroupBox
         Me.GroupBox5 = New System.Windows.Forms.GroupBox
         Me.Label14 = New System.Windows.Forms.Label
@@ -585,7 +585,7 @@ Partial Public Class frmMain
         Me.grpTr.Controls.Add(Me.txtActDatedd)
         Me.grpTr.Controls.Add(Me.txtWithDateyyyy)
         Me.grpTr.Controls.Add(Me.GroupBox7)
-        Me.grpTr.Controls.Add(Me.cdmWithSearch)
+        Me.grpTr.Controls.Add(Me.cmdWithSearch)
         Me.grpTr.Controls.Add(Me.GroupBox6)
         Me.grpTr.Controls.Add(Me.GroupBox5)
         Me.grpTr.Controls.Add(Me.Label14)
@@ -686,14 +686,14 @@ Partial Public Class frmMain
         Me.GroupBox7.TabIndex = 12
         Me.GroupBox7.TabStop = False
         '
-        'cdmWithSearch
+        'cmdWithSearch
         '
-        Me.cdmWithSearch.Enabled = False
-        Me.cdmWithSearch.Location = New System.Drawing.Point(8, 72)
-        Me.cdmWithSearch.Name = "cdmWithSearch"
-        Me.cdmWithSearch.Size = New System.Drawing.Size(88, 24)
-        Me.cdmWithSearch.TabIndex = 11
-        Me.cdmWithSearch.Text = "Search ابحث"
+        Me.cmdWithSearch.Enabled = False
+        Me.cmdWithSearch.Location = New System.Drawing.Point(8, 72)
+        Me.cmdWithSearch.Name = "cmdWithSearch"
+        Me.cmdWithSearch.Size = New System.Drawing.Size(88, 24)
+        Me.cmdWithSearch.TabIndex = 11
+        Me.cmdWithSearch.Text = "Search ابحث"
         '
         'GroupBox6
         '

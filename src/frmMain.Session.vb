@@ -173,7 +173,7 @@ errhand:
 			End
 		End If
 	End Sub
-	Private Sub MenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuAbout.Click
+	Private Sub MnuAbout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuAbout.Click
 		Dim NewAbout As New frmAbout
 		NewAbout.ShowDialog()
 	End Sub
@@ -185,7 +185,7 @@ errhand:
 
 	End Sub
 
-	Private Sub txtTrDate_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTrDay.TextChanged
+	Private Sub txtTrDay_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTrDay.TextChanged
 
 	End Sub
 
@@ -234,7 +234,7 @@ ErrHandler:
 
 	End Sub
 
-	Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdComputeZakah.Click
+	Private Sub cmdComputeZakah_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdComputeZakah.Click
 		If cmdLogINshow.Visible = True Then
 			MsgBox("You are not logged in!", MsgBoxStyle.Critical + MsgBoxStyle.OKOnly)
 			Exit Sub
@@ -249,7 +249,7 @@ ErrHandler:
 		StatusBar1.Text = ""
 	End Sub
 
-	Private Sub GroupBox4_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grpSet.Enter
+	Private Sub grpSet_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grpSet.Enter
 
 	End Sub
 
@@ -303,7 +303,7 @@ ErrHandler:
 		NewConfig.ShowDialog()
 	End Sub
 
-	Private Sub Button3_Click_5(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+	Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
 		grpAdminPass.Visible = False
 	End Sub
 

@@ -13,7 +13,7 @@ Partial Public Class frmMain
 
 
 
-    Private Sub Button3_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSaveTr.Click
+    Private Sub cmdSaveTr_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSaveTr.Click
         ' The login state is read from the visibility of the login button. This check runs before
         ' the error handler is installed.
         If cmdLogINshow.Visible = True Then
@@ -392,11 +392,11 @@ err1:
     End Sub
 
 
-    Private Sub txtActDate_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtWithDatemm.TextChanged
+    Private Sub txtWithDatemm_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtWithDatemm.TextChanged
 
     End Sub
 
-    Private Sub txtWithDate_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtWithDatedd.TextChanged
+    Private Sub txtWithDatedd_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtWithDatedd.TextChanged
 
     End Sub
     Public Function getcarinfo(ByVal num As String) As Object
@@ -496,7 +496,7 @@ err1:
                 txtWithDateyyyy.Enabled = True
                 txtWithDatemm.Enabled = True
                 txtWithDatedd.Enabled = True
-                cdmWithSearch.Enabled = True
+                cmdWithSearch.Enabled = True
 
                 txtWithDatedd.Focus()
             End If
@@ -524,7 +524,7 @@ err1:
                 txtWithDateyyyy.Enabled = False
                 txtWithDatemm.Enabled = False
                 txtWithDatedd.Enabled = False
-                cdmWithSearch.Enabled = False
+                cmdWithSearch.Enabled = False
 
                 txtActDatedd.Focus()
             End If
@@ -541,7 +541,7 @@ err1:
             txtWithDateyyyy.Enabled = False
             txtWithDatemm.Enabled = False
             txtWithDatedd.Enabled = False
-            cdmWithSearch.Enabled = False
+            cmdWithSearch.Enabled = False
         End If
     End Sub
 

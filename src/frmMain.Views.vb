@@ -12,7 +12,7 @@ Partial Public Class frmMain
     ''' to two digits before any parsing, because the date arithmetic below reads fixed character
     ''' positions.
     ''' </summary>
-    Private Sub cdmWithSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cdmWithSearch.Click
+    Private Sub cmdWithSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdWithSearch.Click
         ' Any failure jumps to err1, including CInt on non-numeric date text and a missing table.
         ' The user then sees one general message.
         On Error GoTo err1
@@ -278,7 +278,7 @@ err1:   MsgBox("General Failure Error. Make sure that you are properly connected
 
     End Sub
 
-    Private Sub MenuItem2_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem2.Click
+    Private Sub MenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem2.Click
         Dim result As DialogResult = Me.PrintDialog1.ShowDialog
         If result = DialogResult.OK Then
             PrintDocument1.Print()
@@ -303,7 +303,7 @@ err1:   MsgBox("General Failure Error. Make sure that you are properly connected
     ''' Shows one cash-flow table. When several exist, the user picks which one. Nothing runs while
     ''' the login button is still visible.
     ''' </summary>
-    Private Sub Button4_Click_2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdViewTr.Click
+    Private Sub cmdViewTr_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdViewTr.Click
         If cmdLogINshow.Visible = True Then
             MsgBox("You are not logged in!", MsgBoxStyle.Critical)
             Exit Sub
@@ -411,7 +411,7 @@ err1:   MsgBox("General Failure Error. Make sure that you are properly connected
     ''' Lists all customers. The caption is set to the table name so the delete menu can recognise
     ''' this view.
     ''' </summary>
-    Private Sub Button3_Click_2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdViewCust.Click
+    Private Sub cmdViewCust_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdViewCust.Click
         If cmdLogINshow.Visible = True Then
             MsgBox("You are not logged in!", MsgBoxStyle.Critical)
             Exit Sub

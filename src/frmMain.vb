@@ -104,7 +104,7 @@ Partial Public Class frmMain
     Friend WithEvents txtWithDatemm As System.Windows.Forms.TextBox
     Friend WithEvents MenuItem11 As System.Windows.Forms.MenuItem
     Friend WithEvents MenuItem12 As System.Windows.Forms.MenuItem
-    Friend WithEvents cdmWithSearch As System.Windows.Forms.Button
+    Friend WithEvents cmdWithSearch As System.Windows.Forms.Button
     Friend WithEvents optActDate As System.Windows.Forms.RadioButton
     Friend WithEvents optWithDate As System.Windows.Forms.RadioButton
     Friend WithEvents optNewTr As System.Windows.Forms.RadioButton

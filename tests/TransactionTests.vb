@@ -86,7 +86,7 @@ Public Class TransactionTests
         Assert.False(Main.txtActDatedd.Enabled)
         Main.txtTr.Text = "40"
         Main.optWithDate.Checked = True
-        Assert.True(Main.txtWithDatedd.Enabled And Main.cdmWithSearch.Enabled And Not Main.txtActDatedd.Enabled)
+        Assert.True(Main.txtWithDatedd.Enabled And Main.cmdWithSearch.Enabled And Not Main.txtActDatedd.Enabled)
         Main.txtWithDatedd.Text = "5"
         Main.txtWithDatemm.Text = "3"
         Save("OK")
@@ -101,7 +101,7 @@ Public Class TransactionTests
         Main.txtTr.Text = "25"
         Main.optActDate.Checked = True
         Main.optPayZakah.Checked = True
-        Assert.False(Main.txtActDatedd.Enabled Or Main.txtWithDatedd.Enabled Or Main.cdmWithSearch.Enabled)
+        Assert.False(Main.txtActDatedd.Enabled Or Main.txtWithDatedd.Enabled Or Main.cmdWithSearch.Enabled)
         Save("OK")
         Assert.Equal({25.0}, Amounts("ZakahPayments"))
         Assert.Empty(Amounts("ZakahCashFlow1"))
@@ -126,11 +126,11 @@ Public Class TransactionTests
         Main.txtWithDatedd.Text = "15"
         Main.txtWithDatemm.Text = "06"
         Main.txtWithDateyyyy.Text = "2025"
-        Assert.Contains("closest date was selected", Answer(Sub() Main.cdmWithSearch.PerformClick(), "OK")(0))
+        Assert.Contains("closest date was selected", Answer(Sub() Main.cmdWithSearch.PerformClick(), "OK")(0))
         Assert.Equal({"20", "06", "2025"}, {Main.txtWithDatedd.Text, Main.txtWithDatemm.Text, Main.txtWithDateyyyy.Text})
         Main.txtWithDatedd.Text = "10"
         Main.txtWithDatemm.Text = "02"
-        Assert.Contains("Withdrawal Date is found", Answer(Sub() Main.cdmWithSearch.PerformClick(), "OK")(0))
+        Assert.Contains("Withdrawal Date is found", Answer(Sub() Main.cmdWithSearch.PerformClick(), "OK")(0))
         Assert.Equal(0, Main.DataGrid1.CurrentRowIndex)
     End Sub
 
