@@ -16,10 +16,6 @@ Public Class frmConfig
 
 	End Sub
 
-	Private connString As String
-	Private conn As System.Data.Odbc.OdbcConnection
-
-
 	Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
 		' ****************************************************************************************
 		'THIS should be run ONLY ONCE FOR EACH INSTALLATION, this does the following:
@@ -30,7 +26,6 @@ Public Class frmConfig
 		On Error GoTo Catch1
 		Dim tableName, queryString As String, lMaxRows As Integer, iCashFlowIndx As Integer
 		Dim Connect As New OleDbConnection("PROVIDER=Microsoft.Jet.OLEDB.4.0; Data Source = zakah.mdb")
-		Dim command As New OleDbCommand(queryString, Connect)
 		Dim sqlCommand As New OleDbCommand("", Connect)
 
 		Console.WriteLine("Connection State::" & Connect.State.ToString())
@@ -90,13 +85,9 @@ Catch1:
 		'Define the SQL connetion
 		Dim Connect As New OleDbConnection("PROVIDER=Microsoft.Jet.OLEDB.4.0; Data Source = zakah.mdb")
 		Dim sqlReader As OleDbDataReader
-		Dim sqlAdapter As OleDbDataAdapter
-		Dim command As New OleDbCommand(queryString, Connect)
 		Dim sqlCommand As New OleDbCommand("", Connect)
-		Dim lCount As Integer
 		Console.WriteLine("Connection State::" & Connect.State.ToString())
 		sqlCommand.Connection = Connect
-		sqlAdapter = New OleDbDataAdapter
 		Connect.Open()
 
 		'read the config table
@@ -104,9 +95,7 @@ Catch1:
 		queryString = "SELECT * FROM " & tableName & ""
 		sqlCommand.CommandText = queryString
 		sqlReader = sqlCommand.ExecuteReader
-		lCount = 0
 		While sqlReader.Read
-			lCount += 1
 			lMaxRows = CInt(sqlReader("CashFlowMaxRowSize"))
 		End While
 		sqlReader.Close()
@@ -129,17 +118,14 @@ Catch1:
 		Dim tableName As String
 		Dim lReply As Integer
 		Dim sqlReader As OleDbDataReader
-		Dim sqlAdapter As OleDbDataAdapter
 		lReply = MsgBox("WARNING: Are you sure you want to delete all Zakah tables from the system (if exist)? Doing so will delete all information about ALL Zakah customers.", vbYesNo)
 		If lReply = vbNo Then Exit Sub
 
 		'Define the SQL connetion
 		Dim Connect As New OleDbConnection("PROVIDER=Microsoft.Jet.OLEDB.4.0; Data Source = zakah.mdb")
-		Dim command As New OleDbCommand(queryString, Connect)
 		Dim sqlCommand As New OleDbCommand("", Connect)
 		Console.WriteLine("Connection State::" & Connect.State.ToString())
 		sqlCommand.Connection = Connect
-		sqlAdapter = New OleDbDataAdapter
 
 		Connect.Open()
 
@@ -198,7 +184,6 @@ Catch1:
 		On Error GoTo Catch1
 		Dim lMaxRows As Integer
 		Dim displayString As String
-		Dim sqlAdapter As OleDbDataAdapter
 		Dim tableName As String
 		Dim lReply As Integer
 		lReply = MsgBox("WARNING: Are you sure you want to change Maximum number of rows in the ZakahCashFlow table? Only Admin person who knows what this table contains is supposed to do this change.", vbYesNo)
@@ -206,11 +191,9 @@ Catch1:
 
 		'Define the SQL connetion
 		Dim Connect As New OleDbConnection("PROVIDER=Microsoft.Jet.OLEDB.4.0; Data Source = zakah.mdb")
-		Dim command As New OleDbCommand(queryString, Connect)
 		Dim sqlCommand As New OleDbCommand("", Connect)
 		Console.WriteLine("Connection State::" & Connect.State.ToString())
 		sqlCommand.Connection = Connect
-		sqlAdapter = New OleDbDataAdapter
 
 		Connect.Open()
 

@@ -18,8 +18,6 @@ Partial Public Class frmMain
             Exit Sub
         End If
 
-        'take the information from the txt box
-        Dim accNum As String
         ' From here on, any failure jumps to trouble and shows one generic message.
         On Error GoTo trouble
         '**************************************************************
@@ -28,14 +26,7 @@ Partial Public Class frmMain
 
         Dim SelectsqlStr As String
 
-        Dim selcom As New OleDb.OleDbCommand
-        selcom.CommandText = SelectsqlStr
-        selcom.Connection = conn
-
-        Dim updatecom As New OleDb.OleDbCommand("", conn)
         Console.WriteLine("Connection State::" & conn.State.ToString)
-
-        updatecom.Connection = conn
 
         'Create a dataadapter
         Dim da As New OleDb.OleDbDataAdapter
@@ -43,7 +34,6 @@ Partial Public Class frmMain
         'Get the most recent data 
         conn.Open()
 
-        accNum = txtAccNumber.Text
         Dim TheTableName As String = "ZakahPayments"
         SelectsqlStr = "SELECT * FROM " & TheTableName
 

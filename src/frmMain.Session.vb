@@ -113,8 +113,6 @@ errhand:
 		myKeyTable = "ZakahCustInfo"
 		Dim SQL As String 'SQL statement
 
-		Dim myCommand As OleDbCommand = New OleDbCommand(SQL, myConnection)
-
 		Dim myReader As OleDbDataReader
 
 		Dim CMD2 As OleDbCommand = New OleDbCommand("", myConnection)
@@ -221,8 +219,7 @@ errhand:
 	Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
 		On Error GoTo ErrHandler
 		If Day(Now) = 1 And Mid(TimeString, 1, 5) = "00:01" Then
-			Dim zak As Short
-			zak = CShort(computezakah())
+			computezakah()
 		End If
 		Exit Sub
 
@@ -240,8 +237,7 @@ ErrHandler:
 			Exit Sub
 		End If
 		On Error GoTo ErrHandler
-		Dim zak As Short
-		zak = CShort(computezakah())
+		computezakah()
 		Exit Sub
 
 ErrHandler:

@@ -1,6 +1,5 @@
 Option Strict Off
 Option Explicit On 
-Imports Oracle.DataAccess.Client
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
@@ -24,7 +23,7 @@ Partial Public Class frmMain
         ' From here on, any failure jumps to err1 and shows the general message. This includes
         ' CInt or the Single conversion on non-numeric text.
         On Error GoTo err1
-        Dim cash, cc As Single
+        Dim cash As Single
 
         ' Padding runs before the empty checks, so "7", "3", "04" become "07/03/2004". A year of
         ' one or three digits passes through unchanged.
@@ -99,10 +98,7 @@ Partial Public Class frmMain
         Dim tabname, sql, accnum As String
         Dim amount, accbal As Single
         Dim sqlcmd As OleDb.OleDbCommand
-        Dim dataconection As OleDb.OleDbConnection
         Dim drpt As OleDb.OleDbDataReader
-
-        Dim qrsql As OleDb.OleDbCommand
 
         Dim withdate As String = "N"
         Dim actdate As String = "N"
@@ -150,9 +146,6 @@ Partial Public Class frmMain
         'Declare  OleDb.OleDbConnection object 
         Dim conn As New OleDb.OleDbConnection("PROVIDER=Microsoft.Jet.OLEDB.4.0; Data Source = zakah.mdb")
 
-        'Declare  OleDb.OleDbCommand object 
-        Dim cmd As New OleDb.OleDbCommand(sql, conn)  'It will assign the query to OleDbCommand object
-
         sqlcmd = New OleDb.OleDbCommand("", conn)
         Console.WriteLine("Connection State::" + conn.State.ToString)
 
@@ -169,20 +162,15 @@ Partial Public Class frmMain
             SetCommandParameters(sqlcmd, accnum, trdate, trtime, amount)
             Console.WriteLine("INSERT, Total rows affected:" + CStr(sqlcmd.ExecuteNonQuery()))
         Else
-            Dim x, y, newcashflowindx, cashflowmaxrowsize, indexlength, startyear As Integer
+            Dim newcashflowindx, cashflowmaxrowsize, indexlength, startyear As Integer
             tabname = "ZakahConfig"
             sql = "SELECT * FROM " & tabname & ""
             sqlcmd.CommandText = sql
             drpt = sqlcmd.ExecuteReader
-            x = 0
-            y = 0
-            x = 0
             ' Every ZakahConfig row is read and the last one wins. With no rows, all three values
             ' stay 0, so the table name becomes ZakahCashFlow0 and the start-year check passes any
             ' year.
             While drpt.Read
-
-                x = x + 1
 
                 newcashflowindx = drpt.Item("CashFlowTableIndx")
                 cashflowmaxrowsize = drpt.Item("CashFlowMaxRowSize")
@@ -214,9 +202,7 @@ Partial Public Class frmMain
             sql = "select count(*) from " & tabname
             sqlcmd.CommandText = sql
             drpt = sqlcmd.ExecuteReader
-            x = 0
             While drpt.Read
-                x = x + 1
                 indexlength = drpt.Item(0)
             End While
             drpt.Close()
@@ -402,22 +388,18 @@ err1:
     Public Function getcarinfo(ByVal num As String) As Object
 
         Dim sql As String
-        Dim plate, drivercar, ownercar, carstr, movcar, phone, carphone As String
+        Dim plate, drivercar, carstr, phone, carphone As String
 
         'Declare  OleDb.OleDbConnection object 
         Dim conn As New OleDb.OleDbConnection("PROVIDER=Microsoft.Jet.OLEDB.4.0; Data Source = zakah.mdb")
-        'Declare  command object 
         sql = "SELECT * FROM cars"
-        Dim cmd As New OleDb.OleDbCommand(sql, conn)
 
         Try
             ' Retrieve data from tables
 
-            Dim cmd2, sqlcmd As OleDb.OleDbCommand
+            Dim sqlcmd As OleDb.OleDbCommand
             Dim drpt As OleDb.OleDbDataReader
-            Dim adapter As New OleDb.OleDbDataAdapter
-            Dim carrecordcount, phonecarrecordcount, ownerlen, numlen, phonepos As Integer
-            Dim src As String
+            Dim phonecarrecordcount, ownerlen, numlen As Integer
 
             sqlcmd = New OleDb.OleDbCommand("", conn)
             Console.WriteLine("Connection State::" + conn.State.ToString)
@@ -426,13 +408,10 @@ err1:
             conn.Open()
             sqlcmd.CommandText = sql
             drpt = sqlcmd.ExecuteReader
-            carrecordcount = 0
             phonecarrecordcount = 0
 
 
             While drpt.Read
-
-                carrecordcount = carrecordcount + 1
 
                 phone = drpt.Item("MobilePhone")
                 ownerlen = Len(num)
@@ -457,8 +436,7 @@ err1:
 
             If phonecarrecordcount = 1 Then
 
-                src = drivercar + ", " + carphone + ", " + carstr + ", " + plate
-                getcarinfo = src
+                getcarinfo = drivercar + ", " + carphone + ", " + carstr + ", " + plate
                 Exit Function
 
             End If

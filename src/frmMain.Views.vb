@@ -93,11 +93,8 @@ Partial Public Class frmMain
         Dim cn1 As OleDb.OleDbCommand
 
         Dim dsDAt2 As DataSet
-        Dim dbDataAdapter As System.Data.OleDb.OleDbDataAdapter
-        Dim dataset As System.Data.DataSet
 
         Dim myconnection As System.Data.OleDb.OleDbConnection = New System.Data.OleDb.OleDbConnection(strConn)
-        Dim oleDbCommand As System.Data.OleDb.OleDbCommand = New System.Data.OleDb.OleDbCommand(MySqlstatement, myconnection)
 
         cn1 = New OleDb.OleDbCommand("", myconnection)
 
@@ -105,29 +102,23 @@ Partial Public Class frmMain
 
         cn1.Connection = myconnection
 
-        dbDataAdapter = New System.Data.OleDb.OleDbDataAdapter
-
-        Dim dbDataAdapter2 As System.Data.OleDb.OleDbDataAdapter = New System.Data.OleDb.OleDbDataAdapter
+        Dim dbDataAdapter2 As System.Data.OleDb.OleDbDataAdapter
 
         myconnection.Open()
 
         'Page 1
-        Dim i As Integer
 
         Dim tblname As String = "ZakahConfig"
         MySqlstatement = "SELECT * FROM " & tblname & ""
 
         cn1.CommandText = MySqlstatement
         Dim dr As OleDb.OleDbDataReader = cn1.ExecuteReader
-        Dim r As Integer
-        r = 0
 
         Dim newcashflowtblindx As Integer
 
         ' ZakahConfig is read to its end, so the CashFlowTableIndx of the last row read wins. With
         ' no rows the index stays 0.
         Do While dr.Read()       ' Read the records from Access.
-            r = r + 1
             newcashflowtblindx = dr("CashFlowTableIndx")
         Loop
         dr.Close()
@@ -161,11 +152,8 @@ Partial Public Class frmMain
         End If
 
         Dim onedatevalued, onedatevalues As String
-        Dim tdDate As String
 
-        tdDate = (txtTrDay.Text) & "/" & (txtTrMonth.Text) & "/" & (txtTrYear.Text)
-
-        Dim dayd, daym, dayy As Integer
+        Dim dayd As Integer
         Dim datecur As Integer
 
         ' The search runs whenever a withdrawal year is present, whichever radio button is
@@ -181,7 +169,6 @@ Partial Public Class frmMain
             datecur = CInt((Mid(onedatevalued, 1, 2))) + CInt((Mid(onedatevalued, 3, 2))) * 30 + CInt((Mid(onedatevalued, 5, 4))) * 365
 
             Dim f1 As Integer = 0
-            Dim se As Integer = dsDAt2.Tables(0).Rows.Count()
             Dim mem As Integer = 0
             Dim mindiff As Integer
             For i2 = 0 To dsDAt2.Tables(0).Rows.Count() - 1
@@ -321,11 +308,8 @@ err1:   MsgBox("General Failure Error. Make sure that you are properly connected
         Dim cn1 As OleDb.OleDbCommand
 
         Dim dsDAt2 As DataSet
-        Dim dbDataAdapter As System.Data.OleDb.OleDbDataAdapter
-        Dim dataset As System.Data.DataSet
 
         Dim myconnection As System.Data.OleDb.OleDbConnection = New System.Data.OleDb.OleDbConnection(strConn)
-        Dim oleDbCommand As System.Data.OleDb.OleDbCommand = New System.Data.OleDb.OleDbCommand(MySqlstatement, myconnection)
 
         cn1 = New OleDb.OleDbCommand("", myconnection)
 
@@ -333,21 +317,15 @@ err1:   MsgBox("General Failure Error. Make sure that you are properly connected
 
         cn1.Connection = myconnection
 
-        dbDataAdapter = New System.Data.OleDb.OleDbDataAdapter
-
-        Dim dbDataAdapter2 As System.Data.OleDb.OleDbDataAdapter = New System.Data.OleDb.OleDbDataAdapter
+        Dim dbDataAdapter2 As System.Data.OleDb.OleDbDataAdapter
 
         myconnection.Open()
-        Dim i As Integer
         Dim tblname As String = "ZakahConfig"
         MySqlstatement = "SELECT * FROM " & tblname & ""
 
         cn1.CommandText = MySqlstatement
         Dim dr As OleDb.OleDbDataReader = cn1.ExecuteReader
-        Dim r As Integer
-        r = 0
         Do While dr.Read()       ' Read the records from Access.
-            r = r + 1
             newcashflowtblindx = dr("CashFlowTableIndx")
         Loop
         dr.Close()
@@ -378,9 +356,6 @@ err1:   MsgBox("General Failure Error. Make sure that you are properly connected
             CFtableindex = newcashflowtblindx
         End If
 
-
-        Dim accountnumber As String
-        accountnumber = txtAccNumber.Text
 
         tblname = "ZakahCashFlow" & CStr(CFtableindex)
         MySqlstatement = "SELECT * FROM " & tblname
@@ -421,29 +396,16 @@ err1:   MsgBox("General Failure Error. Make sure that you are properly connected
         strConn = "PROVIDER=Microsoft.Jet.OLEDB.4.0; Data Source = zakah.mdb"
         Dim MySqlstatement As String
 
-        Dim cn1 As OleDb.OleDbCommand
-
         Dim dsDAt2 As DataSet
-        Dim dbDataAdapter As System.Data.OleDb.OleDbDataAdapter
-        Dim dataset As System.Data.DataSet
 
         Dim myconnection As System.Data.OleDb.OleDbConnection = New System.Data.OleDb.OleDbConnection(strConn)
-        Dim oleDbCommand As System.Data.OleDb.OleDbCommand = New System.Data.OleDb.OleDbCommand(MySqlstatement, myconnection)
-
-        cn1 = New OleDb.OleDbCommand("", myconnection)
 
         Console.WriteLine("Connection State::" & myconnection.State.ToString())
 
-        cn1.Connection = myconnection
-
-        dbDataAdapter = New System.Data.OleDb.OleDbDataAdapter
-
-        Dim dbDataAdapter2 As System.Data.OleDb.OleDbDataAdapter = New System.Data.OleDb.OleDbDataAdapter
+        Dim dbDataAdapter2 As System.Data.OleDb.OleDbDataAdapter
 
         Dim tblname As String = "Zakahcustinfo"
         myconnection.Open()
-        Dim accountnumber As String
-        accountnumber = txtAccNumber.Text
         MySqlstatement = "SELECT AccNumber, CustName, joindate, jointime FROM " & tblname
         dbDataAdapter2 = New System.Data.OleDb.OleDbDataAdapter(MySqlstatement, myconnection)
         dsDAt2 = New DataSet("zakahDataSet")
@@ -473,28 +435,15 @@ err1:   MsgBox("General Failure Error. Make sure that you are properly connected
         strConn = "PROVIDER=Microsoft.Jet.OLEDB.4.0; Data Source = zakah.mdb"
         Dim MySqlstatement As String
 
-        Dim cn1 As OleDb.OleDbCommand
-
         Dim dsDAt2 As DataSet
-        Dim dbDataAdapter As System.Data.OleDb.OleDbDataAdapter
-        Dim dataset As System.Data.DataSet
 
         Dim myconnection As System.Data.OleDb.OleDbConnection = New System.Data.OleDb.OleDbConnection(strConn)
-        Dim oleDbCommand As System.Data.OleDb.OleDbCommand = New System.Data.OleDb.OleDbCommand(MySqlstatement, myconnection)
-
-        cn1 = New OleDb.OleDbCommand("", myconnection)
 
         Console.WriteLine("Connection State::" & myconnection.State.ToString())
 
-        cn1.Connection = myconnection
-
-        dbDataAdapter = New System.Data.OleDb.OleDbDataAdapter
-
-        Dim dbDataAdapter2 As System.Data.OleDb.OleDbDataAdapter = New System.Data.OleDb.OleDbDataAdapter
+        Dim dbDataAdapter2 As System.Data.OleDb.OleDbDataAdapter
 
         myconnection.Open()
-        Dim accountnumber As String
-        accountnumber = txtAccNumber.Text
         Dim tblname As String = "ZakahAmount"
         MySqlstatement = "SELECT * FROM " & tblname
         dbDataAdapter2 = New System.Data.OleDb.OleDbDataAdapter(MySqlstatement, myconnection)
@@ -547,24 +496,13 @@ err1:   MsgBox("General Failure Error. Make sure that you are properly connected
         strConn = "PROVIDER=Microsoft.Jet.OLEDB.4.0; Data Source = zakah.mdb"
         Dim MySqlstatement As String
 
-        Dim cn1 As OleDb.OleDbCommand
-
         Dim dsDAt2 As DataSet
-        Dim dbDataAdapter As System.Data.OleDb.OleDbDataAdapter
-        Dim dataset As System.Data.DataSet
 
         Dim myconnection As System.Data.OleDb.OleDbConnection = New System.Data.OleDb.OleDbConnection(strConn)
-        Dim oleDbCommand As System.Data.OleDb.OleDbCommand = New System.Data.OleDb.OleDbCommand(MySqlstatement, myconnection)
-
-        cn1 = New OleDb.OleDbCommand("", myconnection)
 
         Console.WriteLine("Connection State::" & myconnection.State.ToString())
 
-        cn1.Connection = myconnection
-
-        dbDataAdapter = New System.Data.OleDb.OleDbDataAdapter
-
-        Dim dbDataAdapter2 As System.Data.OleDb.OleDbDataAdapter = New System.Data.OleDb.OleDbDataAdapter
+        Dim dbDataAdapter2 As System.Data.OleDb.OleDbDataAdapter
 
         Dim tblname As String
         myconnection.Open()
@@ -626,23 +564,15 @@ err1:   MsgBox("General Failure Error. Make sure that you are properly connected
         Dim strConn As String
         strConn = "PROVIDER=Microsoft.Jet.OLEDB.4.0; Data Source = zakah.mdb"
 
-        Dim cn As OleDb.OleDbCommand
         Dim cn1 As OleDb.OleDbCommand
 
-        Dim dsDAt2 As DataSet
-        Dim dbDataAdapter As System.Data.OleDb.OleDbDataAdapter
-        Dim dataset As System.Data.DataSet
-
         Dim myconnection As System.Data.OleDb.OleDbConnection = New System.Data.OleDb.OleDbConnection(strConn)
-        Dim oleDbCommand As System.Data.OleDb.OleDbCommand = New System.Data.OleDb.OleDbCommand(MySqlstatement, myconnection)
 
         cn1 = New OleDb.OleDbCommand("", myconnection)
 
         Console.WriteLine("Connection State::" & myconnection.State.ToString())
 
         cn1.Connection = myconnection
-
-        dbDataAdapter = New System.Data.OleDb.OleDbDataAdapter
 
         myconnection.Open()
         cn1.CommandText = MySqlstatement
@@ -682,24 +612,13 @@ err1:   MsgBox("Error: Make sure that you selected a valid row in the database!"
         strConn = "PROVIDER=Microsoft.Jet.OLEDB.4.0; Data Source = zakah.mdb"
         Dim MySqlstatement As String
 
-        Dim cn1 As OleDb.OleDbCommand
-
         Dim dsDAt2 As DataSet
-        Dim dbDataAdapter As System.Data.OleDb.OleDbDataAdapter
-        Dim dataset As System.Data.DataSet
 
         Dim myconnection As System.Data.OleDb.OleDbConnection = New System.Data.OleDb.OleDbConnection(strConn)
-        Dim oleDbCommand As System.Data.OleDb.OleDbCommand = New System.Data.OleDb.OleDbCommand(MySqlstatement, myconnection)
-
-        cn1 = New OleDb.OleDbCommand("", myconnection)
 
         Console.WriteLine("Connection State::" & myconnection.State.ToString())
 
-        cn1.Connection = myconnection
-
-        dbDataAdapter = New System.Data.OleDb.OleDbDataAdapter
-
-        Dim dbDataAdapter2 As System.Data.OleDb.OleDbDataAdapter = New System.Data.OleDb.OleDbDataAdapter
+        Dim dbDataAdapter2 As System.Data.OleDb.OleDbDataAdapter
 
         Dim tblname As String
         myconnection.Open()
@@ -737,22 +656,13 @@ err1:   MsgBox("General Failure Error. Make sure that you are properly connected
         Dim cn1 As OleDb.OleDbCommand
         Dim dr As OleDb.OleDbDataReader
 
-        Dim ds1 As DataSet
-        Dim dsDAt3 As DataSet
-        Dim dbDAt As System.Data.OleDb.OleDbDataAdapter
-        Dim dataset As System.Data.DataSet
-        Dim NumRecAc As Integer
-
         strsqlConn = "PROVIDER=Microsoft.Jet.OLEDB.4.0; Data Source = zakah.mdb"
         Dim myconnection As System.Data.OleDb.OleDbConnection = New OleDb.OleDbConnection(strsqlConn)
-        Dim oleDbCommand As System.Data.OleDb.OleDbCommand = New OleDb.OleDbCommand(mySqlstatement1, myconnection)
         cn1 = New OleDb.OleDbCommand("", myconnection)
 
         Console.WriteLine("Connection State::" & myconnection.State.ToString)
 
         cn1.Connection = myconnection
-
-        dbDAt = New System.Data.OleDb.OleDbDataAdapter
 
         myconnection.Open()
 
@@ -762,11 +672,8 @@ err1:   MsgBox("General Failure Error. Make sure that you are properly connected
 
         cn1.CommandText = mySqlstatement1
         dr = cn1.ExecuteReader
-        Dim r As Integer
         Dim Nt As Integer
-        r = 0
         Do While dr.Read()       ' Read the records from Access.
-            r = r + 1
             Nt = dr(0)
         Loop
         dr.Close()
@@ -781,22 +688,13 @@ err1:   MsgBox("General Failure Error. Make sure that you are properly connected
         Dim cn1 As OleDb.OleDbCommand
         Dim dr As OleDb.OleDbDataReader
 
-        Dim ds1 As DataSet
-        Dim dsDAt3 As DataSet
-        Dim dbDAt As System.Data.OleDb.OleDbDataAdapter
-        Dim dataset As System.Data.DataSet
-        Dim NumRecAc As Integer
-
         strsqlConn = "PROVIDER=Microsoft.Jet.OLEDB.4.0; Data Source = zakah.mdb"
         Dim myconnection As System.Data.OleDb.OleDbConnection = New OleDb.OleDbConnection(strsqlConn)
-        Dim oleDbCommand As System.Data.OleDb.OleDbCommand = New OleDb.OleDbCommand(mySqlstatement1, myconnection)
         cn1 = New OleDb.OleDbCommand("", myconnection)
 
         Console.WriteLine("Connection State::" & myconnection.State.ToString)
 
         cn1.Connection = myconnection
-
-        dbDAt = New System.Data.OleDb.OleDbDataAdapter
 
         myconnection.Open()
 
@@ -806,11 +704,8 @@ err1:   MsgBox("General Failure Error. Make sure that you are properly connected
 
         cn1.CommandText = mySqlstatement1
         dr = cn1.ExecuteReader
-        Dim r As Integer
         Dim Nt As Integer
-        r = 0
         Do While dr.Read()       ' Read the records from Access.
-            r = r + 1
             Nt = dr(0)
         Loop
         dr.Close()

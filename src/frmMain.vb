@@ -1,7 +1,6 @@
 Option Strict Off
 Option Explicit On 
 Imports System.Drawing.Printing
-Imports System.Data.Odbc
 Imports Microsoft.VisualBasic
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
@@ -15,8 +14,6 @@ Partial Public Class frmMain
         System.Windows.Forms.Application.Run(New frmMain)
 
     End Sub
-    Private connString As String
-    Private conn As OdbcConnection
     Public Sub New()
         MyBase.New()
         ' Only the first instance that qualifies becomes the default. Later instances leave the
