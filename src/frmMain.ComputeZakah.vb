@@ -1,10 +1,6 @@
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
-#Region " Windows Form Designer generated code "
-
-#End Region
-
     ''' <summary>
     ''' Computes the zakah of every account for each month of the current year and writes one
     ''' ZakahAmount row per account, replacing its earlier row. mk is 2.5 % of the lowest balance
@@ -51,7 +47,7 @@ Partial Public Class frmMain
         grpProgressBar.Visible = True
         UpdateProgressBar(0, accounts.Count, 1, 0)
         For Each accnum As String In accounts
-            StatusBar1.Text = "Computing zakah for Acc.: " & accnum & " (" & CStr(n + 1) & " of " & CStr(accounts.Count) & ")"
+            StatusBar1.Text = "Computing zakah for Acc.: " & accnum & " (" & n + 1 & " of " & accounts.Count & ")"
             ' The account's rows, read once; the balance on a day is the sum of the amounts that the
             ' account owned by then.
             Dim mine As List(Of Integer) = Enumerable.Range(0, owned.Count).Where(Function(r) owners(r) = accnum).ToList()
@@ -79,7 +75,7 @@ Partial Public Class frmMain
         Next
         conn.Close()
         grpProgressBar.Visible = False
-        StatusBar1.Text = "Zakah is computed for " & CStr(n) & " accounts."
+        StatusBar1.Text = "Zakah is computed for " & n & " accounts."
         computezakah = n
     End Function
 

@@ -78,7 +78,6 @@ Partial Public Class frmMain
 errhand:
 		MsgBox("General Failure Error. Make sure that your data base is available and accessable. If the problem persists, then try to run the program again or contact the Manufacturer.", MsgBoxStyle.Critical + MsgBoxStyle.OKOnly)
 	End Sub
-	'--------------- end frmMain ------------------------
 	''' <summary>
 	''' The licence check of frmMain_Load and Verify Reg Key: the key stored in vb.dll.
 	''' </summary>

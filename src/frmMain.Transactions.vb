@@ -3,15 +3,6 @@ Option Explicit On
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
-#Region " Windows Form Designer generated code "
-
-#End Region
-
-
-    '--------------------NEW CHANGES!!!
-
-
-
     Private Sub cmdSaveTr_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSaveTr.Click
         ' The login state is read from the visibility of the login button. This check runs before
         ' the error handler is installed.
@@ -241,7 +232,7 @@ Partial Public Class frmMain
             ' table, whether or not a rollover just happened.
             tabname = "ZakahCashFlow" + CStr(newcashflowindx)
 
-            'Insert withdrawal payment
+            'Insert deposit payment
             If InStr(cbTr.Text, "1") Then
 
                 ' Type "1" is always stored positive and type "2" always negative, whatever sign
@@ -256,7 +247,7 @@ Partial Public Class frmMain
                 SetCommandParameters(sqlcmd, accnum, trdate, trtime, cash, trans, accbal, withdate, actdate, If(propname, ""))
                 Console.WriteLine("INSERT, Total rows affected:" + CStr(sqlcmd.ExecuteNonQuery()))
 
-                'Insert deposit payment
+                'Insert withdrawal payment
 
             ElseIf InStr(cbTr.Text, "2") Then
 

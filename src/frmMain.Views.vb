@@ -106,8 +106,6 @@ Partial Public Class frmMain
 
         myconnection.Open()
 
-        'Page 1
-
         Dim tblname As String = "ZakahConfig"
         MySqlstatement = "SELECT * FROM " & tblname & ""
 
@@ -128,7 +126,7 @@ Partial Public Class frmMain
 
         ' This search always uses the newest cash-flow table. Unlike the transaction view, it
         ' never asks for a table number.
-        tblname = "ZakahCashFlow" & CStr(newcashflowtblindx)
+        tblname = "ZakahCashFlow" & newcashflowtblindx
         ' Only strictly negative amounts of this account are withdrawals here, so zero-amount rows
         ' are not loaded.
         MySqlstatement = "SELECT * FROM " & tblname & " where amount<0 and AccNumber = ?"
@@ -166,7 +164,7 @@ Partial Public Class frmMain
             ' Dates become a rough day count, with 30 days per month and 365 per year. For
             ' example, 05/06/2004 gives 5 + 6*30 + 2004*365 = 731645. 31/01 and 01/02 of the same
             ' year both give 61 plus the year term, so they count as an exact match.
-            datecur = CInt((Mid(onedatevalued, 1, 2))) + CInt((Mid(onedatevalued, 3, 2))) * 30 + CInt((Mid(onedatevalued, 5, 4))) * 365
+            datecur = CInt(Mid(onedatevalued, 1, 2)) + CInt(Mid(onedatevalued, 3, 2)) * 30 + CInt(Mid(onedatevalued, 5, 4)) * 365
 
             Dim f1 As Integer = 0
             Dim mem As Integer = 0
@@ -175,9 +173,9 @@ Partial Public Class frmMain
 
                 ' Grid column 2 is trdate, which holds dates as dd/mm/yyyy: day, month and year are
                 ' read at positions 1, 4 and 7.
-                onedatevalues = CStr(DataGrid1(i2, 2))
+                onedatevalues = DataGrid1(i2, 2)
 
-                dayd = CInt((Mid(onedatevalues, 1, 2))) + CInt((Mid(onedatevalues, 4, 2))) * 30 + CInt((Mid(onedatevalues, 7, 4))) * 365
+                dayd = CInt(Mid(onedatevalues, 1, 2)) + CInt(Mid(onedatevalues, 4, 2)) * 30 + CInt(Mid(onedatevalues, 7, 4)) * 365
 
                 Dim diff As Integer = Math.Abs(datecur - dayd)
                 ' The first row seeds the minimum, so mem starts at row 0 when no later row is
@@ -297,8 +295,6 @@ err1:   MsgBox("General Failure Error. Make sure that you are properly connected
         End If
         On Error GoTo err1
 
-        'Page 1
-
         Dim newcashflowtblindx As Integer
 
         Dim strConn As String
@@ -336,7 +332,7 @@ err1:   MsgBox("General Failure Error. Make sure that you are properly connected
         ' ZakahCashFlow tables are numbered from 1 up to the index in ZakahConfig. If that index
         ' is 1 or less it is used directly, so an empty config queries ZakahCashFlow0.
         If newcashflowtblindx > 1 Then
-            Dim mtext As String = "There are " & CStr(newcashflowtblindx) & " Tables for the Cash Flow. Enter the table you want to view!"
+            Dim mtext As String = "There are " & newcashflowtblindx & " Tables for the Cash Flow. Enter the table you want to view!"
             Dim CFt As String = InputBox(mtext)
             ' An empty answer, including Cancel, abandons the view without an error. Non-numeric
             ' text fails in CInt and goes to err1.
@@ -357,7 +353,7 @@ err1:   MsgBox("General Failure Error. Make sure that you are properly connected
         End If
 
 
-        tblname = "ZakahCashFlow" & CStr(CFtableindex)
+        tblname = "ZakahCashFlow" & CFtableindex
         MySqlstatement = "SELECT * FROM " & tblname
         dsDAt2 = New DataSet("zakahDataSet")
         dbDataAdapter2 = New System.Data.OleDb.OleDbDataAdapter(MySqlstatement, myconnection)
@@ -543,7 +539,7 @@ err1:   MsgBox("General Failure Error. Make sure that you are properly connected
             accountnumber = DataGrid1(rowno, 1)
             ' The caption is used directly as the table name. SN is concatenated as an Integer,
             ' and the account number is bound as a parameter.
-            MySqlstatement = "delete from " & onevalue2 & " where SN=" & CStr(CInt(onevalue)) & " and AccNumber = ?"
+            MySqlstatement = "delete from " & onevalue2 & " where SN=" & CInt(onevalue) & " and AccNumber = ?"
             mtext = "WARNING: Are you sure you want to delete the selected record from the database?: Acc=" & accountnumber & "? Deleting this record will permanently remove it from the data base!"
         ElseIf InStr(onevalue2, "Zakahcustinfo") Then
             accountnumber = DataGrid1(rowno, 0)
