@@ -529,21 +529,21 @@ err1:   MsgBox("General Failure Error. Make sure that you are properly connected
         ' customer grid; only the SN is converted to an Integer, in its DELETE.
         Dim rowno As Integer = DataGrid1.CurrentRowIndex
         Dim onevalue As Object = DataGrid1(rowno, 0)
-        Dim onevalue2 As String = DataGrid1.CaptionText
+        Dim caption As String = DataGrid1.CaptionText
         Dim MySqlstatement As String
         Dim mtext As String
         Dim accountnumber As String
         ' InStr returns a position, or 0 when the text is absent. Or on those integers gives a
         ' nonzero, true value when either name appears. The cash-flow check comes first.
-        If InStr(onevalue2, "ZakahCashFlow") Or InStr(onevalue2, "ZakahPayments") Then
+        If InStr(caption, "ZakahCashFlow") Or InStr(caption, "ZakahPayments") Then
             accountnumber = DataGrid1(rowno, 1)
             ' The caption is used directly as the table name. SN is concatenated as an Integer,
             ' and the account number is bound as a parameter.
-            MySqlstatement = "delete from " & onevalue2 & " where SN=" & CInt(onevalue) & " and AccNumber = ?"
+            MySqlstatement = "delete from " & caption & " where SN=" & CInt(onevalue) & " and AccNumber = ?"
             mtext = "WARNING: Are you sure you want to delete the selected record from the database?: Acc=" & accountnumber & "? Deleting this record will permanently remove it from the data base!"
-        ElseIf InStr(onevalue2, "Zakahcustinfo") Then
+        ElseIf InStr(caption, "Zakahcustinfo") Then
             accountnumber = DataGrid1(rowno, 0)
-            MySqlstatement = "delete from " & onevalue2 & " where AccNumber = ?"
+            MySqlstatement = "delete from " & caption & " where AccNumber = ?"
             mtext = "WARNING: Are you sure you want to delete this account from the database?: Acc=" & accountnumber & "? Deleting this record will permanently remove it and its related records from other tables in the data base!"
         Else
             ' On any other caption nothing is deleted and no message is shown.
@@ -580,11 +580,11 @@ err1:   MsgBox("General Failure Error. Make sure that you are properly connected
         myconnection.Close()
         ' The view matching the deleted table is reloaded. For cash flow, this asks for the table
         ' number again when several exist.
-        If InStr(onevalue2, "ZakahCashFlow") Then
+        If InStr(caption, "ZakahCashFlow") Then
             cmdViewTr.PerformClick()
-        ElseIf InStr(onevalue2, "Zakahcustinfo") Then
+        ElseIf InStr(caption, "Zakahcustinfo") Then
             cmdViewCust.PerformClick()
-        ElseIf InStr(onevalue2, "ZakahPayments") Then
+        ElseIf InStr(caption, "ZakahPayments") Then
             cmdViewZP.PerformClick()
         Else
             Exit Sub
