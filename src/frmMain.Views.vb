@@ -90,17 +90,17 @@ Partial Public Class frmMain
         strConn = "PROVIDER=Microsoft.Jet.OLEDB.4.0; Data Source = zakah.mdb"
         Dim MySqlstatement As String
 
-        Dim cn1 As OleDb.OleDbCommand
+        Dim sqlcmd As OleDb.OleDbCommand
 
         Dim dsDAt2 As DataSet
 
         Dim myconnection As System.Data.OleDb.OleDbConnection = New System.Data.OleDb.OleDbConnection(strConn)
 
-        cn1 = New OleDb.OleDbCommand("", myconnection)
+        sqlcmd = New OleDb.OleDbCommand("", myconnection)
 
         Console.WriteLine("Connection State::" & myconnection.State.ToString())
 
-        cn1.Connection = myconnection
+        sqlcmd.Connection = myconnection
 
         Dim dbDataAdapter2 As System.Data.OleDb.OleDbDataAdapter
 
@@ -109,8 +109,8 @@ Partial Public Class frmMain
         Dim tblname As String = "ZakahConfig"
         MySqlstatement = "SELECT * FROM " & tblname & ""
 
-        cn1.CommandText = MySqlstatement
-        Dim dr As OleDb.OleDbDataReader = cn1.ExecuteReader
+        sqlcmd.CommandText = MySqlstatement
+        Dim dr As OleDb.OleDbDataReader = sqlcmd.ExecuteReader
 
         Dim newcashflowtblindx As Integer
 
@@ -166,8 +166,8 @@ Partial Public Class frmMain
             ' year both give 61 plus the year term, so they count as an exact match.
             datecur = CInt(Mid(onedatevalued, 1, 2)) + CInt(Mid(onedatevalued, 3, 2)) * 30 + CInt(Mid(onedatevalued, 5, 4)) * 365
 
-            Dim f1 As Integer = 0
-            Dim mem As Integer = 0
+            Dim found As Integer = 0
+            Dim closestrow As Integer = 0
             Dim mindiff As Integer
             For i2 = 0 To dsDAt2.Tables(0).Rows.Count() - 1
 
@@ -178,7 +178,7 @@ Partial Public Class frmMain
                 dayd = CInt(Mid(onedatevalues, 1, 2)) + CInt(Mid(onedatevalues, 4, 2)) * 30 + CInt(Mid(onedatevalues, 7, 4)) * 365
 
                 Dim diff As Integer = Math.Abs(datecur - dayd)
-                ' The first row seeds the minimum, so mem starts at row 0 when no later row is
+                ' The first row seeds the minimum, so closestrow starts at row 0 when no later row is
                 ' closer.
                 If i2 = 0 Then
                     mindiff = diff
@@ -186,22 +186,22 @@ Partial Public Class frmMain
                 ' An exact match stops the scan. Otherwise only a strictly smaller gap replaces
                 ' the best row, so on ties the earlier grid row is kept.
                 If diff = 0 Then
-                    f1 = 1
-                    mem = i2
+                    found = 1
+                    closestrow = i2
                     Exit For
                 Else
                     If diff < mindiff Then
                         mindiff = diff
-                        mem = i2
+                        closestrow = i2
                     End If
                 End If
             Next
 
             ' Moving the current cell raises CurrentCellChanged. That handler returns at once
             ' because the caption is not a "Trans., Acc.: " caption.
-            DataGrid1.CurrentCell = New DataGridCell(mem, 1)
-            DataGrid1.Select(mem)
-            If f1 = 0 Then
+            DataGrid1.CurrentCell = New DataGridCell(closestrow, 1)
+            DataGrid1.Select(closestrow)
+            If found = 0 Then
                 MsgBox("Date specified is not found. The closest date was selected.", MsgBoxStyle.Information)
             Else
                 MsgBox("Withdrawal Date is found!", MsgBoxStyle.Information)
@@ -301,17 +301,17 @@ err1:   MsgBox("General Failure Error. Make sure that you are properly connected
         strConn = "PROVIDER=Microsoft.Jet.OLEDB.4.0; Data Source = zakah.mdb"
         Dim MySqlstatement As String
 
-        Dim cn1 As OleDb.OleDbCommand
+        Dim sqlcmd As OleDb.OleDbCommand
 
         Dim dsDAt2 As DataSet
 
         Dim myconnection As System.Data.OleDb.OleDbConnection = New System.Data.OleDb.OleDbConnection(strConn)
 
-        cn1 = New OleDb.OleDbCommand("", myconnection)
+        sqlcmd = New OleDb.OleDbCommand("", myconnection)
 
         Console.WriteLine("Connection State::" & myconnection.State.ToString())
 
-        cn1.Connection = myconnection
+        sqlcmd.Connection = myconnection
 
         Dim dbDataAdapter2 As System.Data.OleDb.OleDbDataAdapter
 
@@ -319,8 +319,8 @@ err1:   MsgBox("General Failure Error. Make sure that you are properly connected
         Dim tblname As String = "ZakahConfig"
         MySqlstatement = "SELECT * FROM " & tblname & ""
 
-        cn1.CommandText = MySqlstatement
-        Dim dr As OleDb.OleDbDataReader = cn1.ExecuteReader
+        sqlcmd.CommandText = MySqlstatement
+        Dim dr As OleDb.OleDbDataReader = sqlcmd.ExecuteReader
         Do While dr.Read()       ' Read the records from Access.
             newcashflowtblindx = dr("CashFlowTableIndx")
         Loop
@@ -560,22 +560,22 @@ err1:   MsgBox("General Failure Error. Make sure that you are properly connected
         Dim strConn As String
         strConn = "PROVIDER=Microsoft.Jet.OLEDB.4.0; Data Source = zakah.mdb"
 
-        Dim cn1 As OleDb.OleDbCommand
+        Dim sqlcmd As OleDb.OleDbCommand
 
         Dim myconnection As System.Data.OleDb.OleDbConnection = New System.Data.OleDb.OleDbConnection(strConn)
 
-        cn1 = New OleDb.OleDbCommand("", myconnection)
+        sqlcmd = New OleDb.OleDbCommand("", myconnection)
 
         Console.WriteLine("Connection State::" & myconnection.State.ToString())
 
-        cn1.Connection = myconnection
+        sqlcmd.Connection = myconnection
 
         myconnection.Open()
-        cn1.CommandText = MySqlstatement
+        sqlcmd.CommandText = MySqlstatement
         ' The OLE DB provider binds "?" placeholders by position, so the parameter name does not
         ' need to match anything.
-        cn1.Parameters.Add(New OleDb.OleDbParameter("AccNumber", accountnumber))
-        Console.WriteLine("Delete:" & cn1.ExecuteNonQuery())
+        sqlcmd.Parameters.Add(New OleDb.OleDbParameter("AccNumber", accountnumber))
+        Console.WriteLine("Delete:" & sqlcmd.ExecuteNonQuery())
 
         myconnection.Close()
         ' The view matching the deleted table is reloaded. For cash flow, this asks for the table
@@ -649,16 +649,16 @@ err1:   MsgBox("General Failure Error. Make sure that you are properly connected
         Dim strsqlConn As String
         Dim mySqlstatement1 As String
 
-        Dim cn1 As OleDb.OleDbCommand
+        Dim sqlcmd As OleDb.OleDbCommand
         Dim dr As OleDb.OleDbDataReader
 
         strsqlConn = "PROVIDER=Microsoft.Jet.OLEDB.4.0; Data Source = zakah.mdb"
         Dim myconnection As System.Data.OleDb.OleDbConnection = New OleDb.OleDbConnection(strsqlConn)
-        cn1 = New OleDb.OleDbCommand("", myconnection)
+        sqlcmd = New OleDb.OleDbCommand("", myconnection)
 
         Console.WriteLine("Connection State::" & myconnection.State.ToString)
 
-        cn1.Connection = myconnection
+        sqlcmd.Connection = myconnection
 
         myconnection.Open()
 
@@ -666,8 +666,8 @@ err1:   MsgBox("General Failure Error. Make sure that you are properly connected
         tblname1 = "ZakahCashFlow"
         mySqlstatement1 = "select count(*) from " & tblname1
 
-        cn1.CommandText = mySqlstatement1
-        dr = cn1.ExecuteReader
+        sqlcmd.CommandText = mySqlstatement1
+        dr = sqlcmd.ExecuteReader
         Dim Nt As Integer
         Do While dr.Read()       ' Read the records from Access.
             Nt = dr(0)
@@ -681,16 +681,16 @@ err1:   MsgBox("General Failure Error. Make sure that you are properly connected
         Dim strsqlConn As String
         Dim mySqlstatement1 As String
 
-        Dim cn1 As OleDb.OleDbCommand
+        Dim sqlcmd As OleDb.OleDbCommand
         Dim dr As OleDb.OleDbDataReader
 
         strsqlConn = "PROVIDER=Microsoft.Jet.OLEDB.4.0; Data Source = zakah.mdb"
         Dim myconnection As System.Data.OleDb.OleDbConnection = New OleDb.OleDbConnection(strsqlConn)
-        cn1 = New OleDb.OleDbCommand("", myconnection)
+        sqlcmd = New OleDb.OleDbCommand("", myconnection)
 
         Console.WriteLine("Connection State::" & myconnection.State.ToString)
 
-        cn1.Connection = myconnection
+        sqlcmd.Connection = myconnection
 
         myconnection.Open()
 
@@ -698,8 +698,8 @@ err1:   MsgBox("General Failure Error. Make sure that you are properly connected
         tblname1 = "ZakahCashFlow"
         mySqlstatement1 = "select count(*) from " & tblname1
 
-        cn1.CommandText = mySqlstatement1
-        dr = cn1.ExecuteReader
+        sqlcmd.CommandText = mySqlstatement1
+        dr = sqlcmd.ExecuteReader
         Dim Nt As Integer
         Do While dr.Read()       ' Read the records from Access.
             Nt = dr(0)
