@@ -23,7 +23,7 @@ Partial Public Class frmMain
         ' withdrawal date that a returned amount makes good, else the transaction date.
         Dim owners As New List(Of String), owned As New List(Of Date), amounts As New List(Of Double)
         For i = 1 To cashflowindx
-            sqlcmd.CommandText = "SELECT * FROM ZakahCashFlow" & CStr(i)
+            sqlcmd.CommandText = "SELECT * FROM ZakahCashFlow" & i
             drpt = sqlcmd.ExecuteReader
             While drpt.Read
                 Dim d As String = drpt.Item("trdate")
