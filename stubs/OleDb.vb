@@ -58,10 +58,12 @@ Namespace Global.System.Data.OleDb
             Me.Connection = connection
         End Sub
 
-        ' Jet's auto-numbered column type becomes SQLite's auto-numbered integer key, and the
-        ' "?" placeholders are bound by position, as OLE DB binds them.
+        ' Jet's auto-numbered column type becomes SQLite's auto-numbered integer key, Jet's number
+        ' (a Double) becomes double, so that a whole number is kept and read as a Double too, and
+        ' the "?" placeholders are bound by position, as OLE DB binds them.
         Friend Function ToSqlite() As SqliteCommand
             Dim sql As String = Regex.Replace(CommandText, "\bautoincrement\b", "INTEGER PRIMARY KEY AUTOINCREMENT", RegexOptions.IgnoreCase)
+            sql = Regex.Replace(sql, "\bnumber\b", "double", RegexOptions.IgnoreCase)
             Dim command As New SqliteCommand(sql, Connection.Inner)
             For Each parameter As OleDbParameter In Parameters
                 command.Parameters.Add(New SqliteParameter With {.Value = parameter.Value})
